@@ -21,7 +21,7 @@ Public Class About
         System.Diagnostics.Process.Start(CCMLinkLabel.Text)
         ' Reached only when Process.Start does not throw; otherwise the dialog stays open and the
         ' caller shows its message.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub EmailLinkLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles EmailLinkLabel.LinkClicked
@@ -35,7 +35,7 @@ Public Class About
         EmailLinkLabel.LinkVisited = True
         ' This address is kept apart from the label text, so change both together.
         System.Diagnostics.Process.Start("mailto:support@profile-app.example")
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 

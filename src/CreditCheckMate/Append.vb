@@ -307,9 +307,7 @@ Public Class Append
         If LTrim(previousad3) = "" Then
             previousad3 = vbNewLine
         Else
-            ' This reuses socsec1 as already rewritten above, not previousad3's own text, so it
-            ' must stay after the socsec1 block.
-            previousad3 = "-" & socsec1 & vbNewLine & vbNewLine & vbNewLine
+            previousad3 = "-" & previousad3 & vbNewLine & vbNewLine & vbNewLine
         End If
 
         Dim usadress(0 To 12) As String
@@ -328,9 +326,9 @@ Public Class Append
         usadress(12) = previousad3
         Dim Customeruseradress As String = String.Concat(usadress)
 
-        ' Windows paths ignore case, so this is the Appendtmp.tmp written by Add. Build Letter is
-        ' only enabled after an Add has run.
-        Dim statement As String = System.IO.File.ReadAllText(xg1 & "\Program Files\Renrarix\ccm\inf\appendtmp.tmp", System.Text.Encoding.UTF8)
+        ' This is the Appendtmp.tmp written by Add, named in the same case, as not every file
+        ' system ignores case. Build Letter is only enabled after an Add has run.
+        Dim statement As String = System.IO.File.ReadAllText(xg1 & "\Program Files\Renrarix\ccm\inf\Appendtmp.tmp", System.Text.Encoding.UTF8)
         Dim dated As String = Date.Today.ToLongDateString
         ' Letter order: consumer block, phone and mailing lines, SSN, bureau address, date,
         ' salutation, body, statements, closing.
@@ -364,7 +362,7 @@ Public Class Append
        
         ' The temp file is deleted before saving. A letter whose smallname is neither "1" nor "2"
         ' is shown but never saved, and its statements are gone.
-        IO.File.Delete(xg1 & "\Program Files\Renrarix\ccm\inf\appendtmp.tmp")
+        IO.File.Delete(xg1 & "\Program Files\Renrarix\ccm\inf\Appendtmp.tmp")
         If smallname = "1" Then
 
             CCMrMain.RichTextBoxPrintCtrl1.SaveFile(xg1 & "\Program Files\Renrarix\ccm\ccmreports\createsusr1\appendreport.rtf")
@@ -375,13 +373,13 @@ Public Class Append
             CCMrMain.RichTextBoxPrintCtrl1.SaveFile(xg1 & "\Program Files\Renrarix\ccm\ccmreports\createsusr2\appendreport.rtf")
             CCMrMain.DispCButtonItem.Enabled = True
         End If
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub AppendCancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AppendCancelButton.Click
         ' Cancel leaves Appendtmp.tmp in place, so statements already added stay in the file and
         ' the next Add appends after them.
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class
 End Namespace

@@ -407,7 +407,7 @@ Public Class Dispute1
             CCMrMain.DispCButtonItem.Enabled = True
         End If
         ' Build always closes the form once the letter has been saved.
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 
@@ -676,7 +676,7 @@ Public Class Dispute1
         ' This discards the items added so far. File.Delete does not throw when the file is
         ' absent.
         System.IO.File.Delete(temppath + "\Program Files\Renrarix\ccm\inf\Disptmp.tmp")
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub RepYYTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RepYYTextBox.KeyPress
