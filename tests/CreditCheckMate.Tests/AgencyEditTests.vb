@@ -8,7 +8,8 @@ Public Class AgencyEditTests
     End Function
 
     <Fact>
-    Public Sub OpensOnTheChosenBureauAndShowsThePickedOne()
+    Public Sub OpensOnTheChosenBureauShowsThePickedOneAndCancelWritesNothing()
+        Dim Before() As Byte = File.ReadAllBytes(Inf("AgencyInfo.inf"))
         Dim Shown As New List(Of String)
         WithMainWindow(Sub(Main)
                            ClickItem(Main, "TransUnionButtonItem")
@@ -21,6 +22,7 @@ Public Class AgencyEditTests
                            ClickItem(Main, "AgencyButtonItem")
                        End Sub)
         Assert.Equal({"TransUnion|Dispute Department|P.O. BOX 2000||CHESTER|PA|19016", "Equifax|Dispute Department|P.O. BOX 740256||ATLANTA|GA|30374"}, Shown)
+        Assert.Equal(Before, File.ReadAllBytes(Inf("AgencyInfo.inf")))
     End Sub
 
     <Fact>
