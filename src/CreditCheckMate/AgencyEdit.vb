@@ -173,10 +173,9 @@ Public Class AgencyEdit
     End Sub
 
     Private Sub ZipTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ZipTextBox.KeyPress
-        ' Backspace is below "0" and is discarded as well. Only digits and the hyphen get through,
-        ' and MaxLength 10 fits "12345-6789".
+        ' Only digits, the hyphen and Backspace get through, and MaxLength 10 fits "12345-6789".
         If e.KeyChar < "0" OrElse e.KeyChar > "9" Then e.Handled = True
-        If e.KeyChar = "-" Then
+        If e.KeyChar = "-" OrElse e.KeyChar = ControlChars.Back Then
             e.Handled = False
         End If
     End Sub
@@ -438,6 +437,12 @@ Public Class AgencyEdit
             Exit Sub
         End If
 
+        ' A comma would be read back as a field separator, so the boxes are saved without theirs.
+        AgenAttnTextBox.Text = Replace(AgenAttnTextBox.Text, ",", "")
+        Addr1TextBox.Text = Replace(Addr1TextBox.Text, ",", "")
+        Addr2TextBox.Text = Replace(Addr2TextBox.Text, ",", "")
+        CityTextBox.Text = Replace(CityTextBox.Text, ",", "")
+
         ' Only the chosen bureau's slot is rebuilt: Experian 0, TransUnion 1, Equifax 2. The other
         ' two lines are written back exactly as read from the same position, so the file is
         ' expected in that order.
@@ -445,8 +450,7 @@ Public Class AgencyEdit
             GArr(0) = "EXP"
             NArr(0) = "Experian"
             ' Attention is stored in proper case; address, city and state in upper case; zip as
-            ' typed. A comma in any box becomes an extra separator in the saved line and shifts
-            ' the fields on the next read.
+            ' typed.
             AArr(0) = StrConv(AgenAttnTextBox.Text, VbStrConv.ProperCase)
             A1Arr(0) = StrConv(Addr1TextBox.Text, VbStrConv.Uppercase)
             A2Arr(0) = StrConv(Addr2TextBox.Text, VbStrConv.Uppercase)

@@ -17,12 +17,12 @@ Public Class Append
 
     Private Sub AppendRichTextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles AppendRichTextBox.Enter
 
-        ' The warning does not stop entry; Add is enabled afterwards either way.
+        ' The warning does not stop entry, but Add stays off until an item is chosen.
         If AppendAcctComboBox.Text = "Select" Then
             Dim intreply As Integer
             intreply = MessageBox.Show("Please Choose a Dispute Item.          ", "Entry Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             If intreply = DialogResult.OK Then
-
+                Exit Sub
             End If
 
         End If
@@ -72,7 +72,7 @@ Public Class Append
             Dim Appendtmp As IO.StreamWriter
 
             ' The first Add creates the file and later ones append, so it collects one block per
-            ' account until Build Letter reads and deletes it.
+            ' account until Build Letter reads and deletes it, or Cancel deletes it.
             If System.IO.File.Exists(xg1 & "\Program Files\Renrarix\ccm\inf\Appendtmp.tmp") = False Then
 
                 Appendtmp = System.IO.File.CreateText(xg1 & "\Program Files\Renrarix\ccm\inf\Appendtmp.tmp")
@@ -96,8 +96,12 @@ Public Class Append
                 AppendFinButton.BackColor = Color.LightGray
                 AppendRichTextBox.Clear()
                 ' Resets the box to the first remaining account. Once every item has been removed,
-                ' Items is empty and Item(0) throws.
-                AppendAcctComboBox.Text = AppendAcctComboBox.Items.Item(0)
+                ' there is none to add, and Add goes off.
+                If AppendAcctComboBox.Items.Count > 0 Then
+                    AppendAcctComboBox.Text = AppendAcctComboBox.Items.Item(0)
+                Else
+                    AppendAddButton.Enabled = False
+                End If
             Else
                 If True Then
                     AppendFinButton.Enabled = True
@@ -377,8 +381,8 @@ Public Class Append
     End Sub
 
     Private Sub AppendCancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AppendCancelButton.Click
-        ' Cancel leaves Appendtmp.tmp in place, so statements already added stay in the file and
-        ' the next Add appends after them.
+        ' This discards the statements added so far.
+        IO.File.Delete(Microsoft.VisualBasic.Left(AppDomain.CurrentDomain.BaseDirectory, 2) & "\Program Files\Renrarix\ccm\inf\Appendtmp.tmp")
         Me.Close()
     End Sub
 End Class

@@ -413,12 +413,13 @@ Public Class Dispute1
 
     ''' <summary>
     ''' Opdata.inf is read here only to set the title. An unknown bureau choice keeps the designer
-    ''' title.
+    ''' title. Each new form starts a fresh item list.
     ''' </summary>
     Public Sub New()
 
         ' This call is required by the designer.
         InitializeComponent()
+        ContAdd = False
 
         Dim TempFile As String
         Dim TempPath As String
@@ -464,7 +465,7 @@ Public Class Dispute1
         Dim OpOrigin As String
         Dim OpUser As String
         Dim LINE8 As String
-        If DisComboBox.Text = "Select" Then
+        If DisComboBox.Text = "Select" OrElse DisComboBox.Text = "" Then
             ' With only an OK button the result is always OK, so the handler always stops here.
             If MessageBox.Show("Please Choose a Dispute Item          ", "Entry Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning) = DialogResult.OK Then
                 DisComboBox.Enabled = True
@@ -489,10 +490,10 @@ Public Class Dispute1
         ' This runs before the year is validated, so the day can already have been changed to 28
         ' when the year is still empty or out of range.
         ChkLeapYear()
-        ' The year is compared as a string, and the box's MaxLength of 4 caps its length. The
+        ' The year is compared as a number, and the box's MaxLength of 4 caps its length. The
         ' upper bound is the last four characters of today's short date, which is the current year
         ' only where that format ends in a four-digit year.
-        If RepYYTextBox.Text < "1970" OrElse RepYYTextBox.Text > Microsoft.VisualBasic.Right(Today.ToShortDateString, 4) Then
+        If Val(RepYYTextBox.Text) < 1970 OrElse Val(RepYYTextBox.Text) > Val(Microsoft.VisualBasic.Right(Today.ToShortDateString, 4)) Then
             If MessageBox.Show("Please Enter the correct year.          ", "Entry Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning) = DialogResult.OK Then
                 RepYYTextBox.Enabled = True
                 RepYYTextBox.Focus()
@@ -535,8 +536,8 @@ Public Class Dispute1
             TempFile = "EQU"
             Me.Text = "  Disputed Item for [Equifax Letter]"
         End If
-        ' ContAdd is Shared, so its value carries over to the next instance of this form. Only the
-        ' No branch below sets it back to False, and only a False value starts a fresh item list.
+        ' ContAdd is Shared. A new form and the No branch below set it back to False, and only a
+        ' False value starts a fresh item list.
         If ContAdd <> True Then
             AddItemLtr = ""
             AddItemFile = ""
@@ -680,9 +681,9 @@ Public Class Dispute1
     End Sub
 
     Private Sub RepYYTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RepYYTextBox.KeyPress
-        ' Every non-digit, including Backspace, is swallowed. ShortcutsEnabled is off, so pasting
-        ' through the keyboard is blocked too.
-        If e.KeyChar < "0" Or e.KeyChar > "9" Then
+        ' Every non-digit but Backspace is swallowed. ShortcutsEnabled is off, so pasting through
+        ' the keyboard is blocked too.
+        If (e.KeyChar < "0" Or e.KeyChar > "9") And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
     End Sub

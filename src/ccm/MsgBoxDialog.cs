@@ -28,6 +28,7 @@ namespace ccm
             frm.message = str;
 
             frm.ShowDialog();
+            frm.Dispose();
         }
     }
 }

@@ -55,7 +55,7 @@ Public Class AgencyEditTests
         WithMainWindow(Sub(Main)
                            OnDialog(Of AgencyEdit)(Sub(E)
                                                        E.AgenAttnTextBox.Text = "consumer disputes"
-                                                       E.Addr1TextBox.Text = "po box 9701"
+                                                       E.Addr1TextBox.Text = "po box 9701, dept 5"
                                                        E.CityTextBox.Text = "dallas"
                                                        E.StateComboBox.Text = "tx"
                                                        E.ZipTextBox.Text = "75001"
@@ -64,7 +64,7 @@ Public Class AgencyEditTests
                            ClickItem(Main, "AgencyButtonItem")
                            Letter = WriteDisputeLetter(Main)
                        End Sub)
-        Assert.Equal({"EXP,Consumer Disputes,Experian,PO BOX 9701,,DALLAS,TX,75001"}.Concat(Others), File.ReadAllLines(Inf("AgencyInfo.inf")))
-        Assert.Contains(vbLf & "Experian" & vbLf & "PO BOX 9701" & vbLf & "DALLAS, TX 75001" & vbLf, Letter)
+        Assert.Equal({"EXP,Consumer Disputes,Experian,PO BOX 9701 DEPT 5,,DALLAS,TX,75001"}.Concat(Others), File.ReadAllLines(Inf("AgencyInfo.inf")))
+        Assert.Contains(vbLf & "Experian" & vbLf & "PO BOX 9701 DEPT 5" & vbLf & "DALLAS, TX 75001" & vbLf, Letter)
     End Sub
 End Class

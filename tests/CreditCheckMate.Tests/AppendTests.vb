@@ -37,10 +37,12 @@ Public Class AppendTests
     End Sub
 
     <Fact>
-    Public Sub YesMovesToTheNextItemAndCancelKeepsTheStatements()
+    Public Sub YesMovesToTheNextItemUntilNoneIsLeftAndCancelDropsTheStatements()
         WriteDisputedItems("1", "AB1234", "CD5678")
         Dim Left() As Object = Nothing
         Dim Text As String = Nothing
+        Dim AddOn As Boolean
+        Dim Added() As String = Nothing
         WithMainWindow(Sub(Main)
                            OnDialog(Of Append)(Sub(A)
                                                    A.AppendAcctComboBox.SelectedIndex = 0
@@ -50,6 +52,11 @@ Public Class AppendTests
                                                    A.AppendAddButton.PerformClick()
                                                    Left = A.AppendAcctComboBox.Items.Cast(Of Object)().ToArray()
                                                    Text = A.AppendAcctComboBox.Text
+                                                   A.AppendRichTextBox.Text = "Never late."
+                                                   OnMessage(DialogResult.Yes)
+                                                   A.AppendAddButton.PerformClick()
+                                                   AddOn = A.AppendAddButton.Enabled
+                                                   Added = File.ReadAllLines(Inf("Appendtmp.tmp"))
                                                    A.AppendCancelButton.PerformClick()
                                                End Sub)
                            ClickItem(Main, "AppendButtonItem")
@@ -57,6 +64,26 @@ Public Class AppendTests
         Dim Second As String = "Late Payment 3/15/2024    Account or Ref. No.: CD5678"
         Assert.Equal({Second}, Left)
         Assert.Equal(Second, Text)
-        Assert.Equal({"Late Payment Account or Ref. No.: AB1234 -> Append with the following:", "Paid on time.", ""}, File.ReadAllLines(Inf("Appendtmp.tmp")))
+        Assert.False(AddOn)
+        Assert.Equal(6, Added.Length)
+        Assert.False(File.Exists(Inf("Appendtmp.tmp")))
+    End Sub
+
+    <Fact>
+    Public Sub StatementBeforeAnItemWarnsAndKeepsAddOff()
+        WriteDisputedItems("1", "AB1234")
+        Dim AddOn As Boolean = True
+        WithMainWindow(Sub(Main)
+                           OnDialog(Of Append)(Sub(A)
+                                                   OnMessage(DialogResult.OK)
+                                                   A.AppendRichTextBox.Focus()
+                                                   Application.DoEvents()
+                                                   AddOn = A.AppendAddButton.Enabled
+                                                   A.AppendCancelButton.PerformClick()
+                                               End Sub)
+                           ClickItem(Main, "AppendButtonItem")
+                       End Sub)
+        Assert.Equal("Entry Warning: Please Choose a Dispute Item.", Messages.Single().TrimEnd())
+        Assert.False(AddOn)
     End Sub
 End Class

@@ -25,6 +25,7 @@ Public Class DisputeTests
     Public Sub YesClearsTheFieldsAndCancelDropsTheItems()
         Dim Cleared As String = Nothing
         Dim Added() As String = Nothing
+        Dim Letter As String = Nothing
         WithMainWindow(Sub(Main)
                            OnDialog(Of Dispute1)(Sub(D)
                                                      FillItem(D, "Collection", "5", "1", "2023", "xy999")
@@ -35,17 +36,21 @@ Public Class DisputeTests
                                                      D.CanButton.PerformClick()
                                                  End Sub)
                            ClickItem(Main, "DisputeButtonItem")
+                           Letter = WriteDisputeLetter(Main)
                        End Sub)
         Assert.Equal("", Cleared)
         Assert.Single(Added)
-        Assert.False(File.Exists(Inf("Disptmp.tmp")))
+        Assert.DoesNotContain("XY999", Letter)
+        Assert.Single(File.ReadAllLines(Inf("us1disp.inf")))
     End Sub
 
     <Theory>
     <InlineData("Select", "3", "15", "2024", "ab1234", "Please Choose a Dispute Item")>
+    <InlineData("", "3", "15", "2024", "ab1234", "Please Choose a Dispute Item")>
     <InlineData("Inquiry", "", "15", "2024", "ab1234", "Please Enter the Month.")>
     <InlineData("Inquiry", "3", "", "2024", "ab1234", "Please Enter the Day.")>
     <InlineData("Inquiry", "3", "15", "1969", "ab1234", "Please Enter the correct year.")>
+    <InlineData("Inquiry", "3", "15", "201", "ab1234", "Please Enter the correct year.")>
     <InlineData("Inquiry", "3", "15", "next", "ab1234", "Please Enter the correct year.")>
     <InlineData("Inquiry", "3", "15", "2024", " ab", "Please Enter the correct Account or Ref. No.")>
     Public Sub AddStopsWithItsWarning(ByVal Type As String, ByVal Month As String, ByVal Day As String, ByVal Year As String, ByVal Account As String, ByVal Warning As String)

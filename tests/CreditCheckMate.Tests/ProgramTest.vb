@@ -91,11 +91,11 @@ Public MustInherit Class ProgramTest
     End Sub
 
     ''' <summary>
-    ''' Fills Dispute1's boxes as a user does, picking the type from its list; entering the
-    ''' merchant box loads the type's reason.
+    ''' Fills Dispute1's boxes as a user does, picking the type, unless it is "", from its list;
+    ''' entering the merchant box loads the type's reason.
     ''' </summary>
     Protected Shared Sub FillItem(ByVal D As Dispute1, ByVal Type As String, ByVal Month As String, ByVal Day As String, ByVal Year As String, ByVal Account As String)
-        D.DisComboBox.SelectedIndex = D.DisComboBox.FindString(Type)
+        If Type <> "" Then D.DisComboBox.SelectedIndex = D.DisComboBox.FindString(Type)
         D.RepMMComboBox.Text = Month
         D.RepDDComboBox.Text = Day
         D.RepYYTextBox.Text = Year
