@@ -24,7 +24,6 @@ Public MustInherit Class ProgramTest
         For Each Name In Shipped
             File.Copy(Name, Inf(Path.GetFileName(Name)))
         Next
-        Dispute1.ContAdd = False
         Messages.Clear()
     End Sub
 
