@@ -167,19 +167,19 @@ Public Class Dispute1
         Dim TempDir As String
         Dim Temp5 As String = ""
         Dim Path As String
-        Dim TempFile As String
+        Dim AgencyType As String
         Dim ConvOpChoice As String
         Dim SendName As String
         Dim SenderData As String
         Dim SenderLine As String
         Dim P01Type As String
-        Dim P02Agent As String
-        Dim P03AgentCode As String
+        Dim P02AgentAttn As String
+        Dim P03AgentName As String
         Dim P04AgentAddr1 As String
         Dim P05AgentAddr2 As String
-        Dim P06AgentAddr3 As String
-        Dim P07AgentCity As String
-        Dim P08AgentST As String
+        Dim P06AgentCity As String
+        Dim P07AgentST As String
+        Dim P08AgentZip As String
         Dim TheAdressLine As String
         Dim UserOpt As String
         Dim i As Integer
@@ -192,21 +192,21 @@ Public Class Dispute1
         Dim UsFirst As String
         Dim UsName1 As String
         Dim UsLast As String
-        Dim UsName2 As String
-        Dim SrtDTyp As String
-        Dim OneLitr As String
-        Dim UsDrctry1 As String
+        Dim UsSuffix As String
+        Dim UsSsn1 As String
+        Dim UsSsn2 As String
+        Dim UsSsn3 As String
         Dim UsDrctry2 As String
         Dim PlusParaDis As String
         Dim PlusDataDis As String
         Dim UsAddr1 As String
-        Dim PopSec As String
+        Dim UsAddr2 As String
         Dim UsCity As String
         Dim UsState As String
         Dim UsZip As String
         Dim UsFile1 As String
         Dim UsFile2 As String
-        Dim UsFile3 As String
+        Dim UsZip4 As String
         Dim UsHedData1 As String
         Dim UsHedData2 As String
         Dim UsHedData3 As String
@@ -216,7 +216,7 @@ Public Class Dispute1
         Dim UsHedPara2 As String
         Dim SalutaryData As String
 
-        TempFile = ""
+        AgencyType = ""
         ' This holds the drive of the application folder, for example "C:", so every data file is
         ' looked up on that drive.
         Path = Microsoft.VisualBasic.Left(AppDomain.CurrentDomain.BaseDirectory, 2)
@@ -233,55 +233,55 @@ Public Class Dispute1
         TxtOpData.Close()
 
         If ConvOpChoice = "1" Then
-            TempFile = "EXP"
+            AgencyType = "EXP"
             Me.Text = "  Disputed Item for [Experian Letter]"
         End If
         If ConvOpChoice = "2" Then
-            TempFile = "TRA"
+            AgencyType = "TRA"
             Me.Text = "  Disputed Item for [TransUnion Letter]"
         End If
         If ConvOpChoice = "3" Then
-            TempFile = "EQU"
+            AgencyType = "EQU"
             Me.Text = "  Disputed Item for [Equifax Letter]"
         End If
 
         i = 0
         P01Type = ""
-        P02Agent = ""
-        P03AgentCode = ""
+        P02AgentAttn = ""
+        P03AgentName = ""
         P04AgentAddr1 = ""
         P05AgentAddr2 = ""
-        P06AgentAddr3 = ""
-        P07AgentCity = ""
-        P08AgentST = ""
+        P06AgentCity = ""
+        P07AgentST = ""
+        P08AgentZip = ""
         SenderLine = ""
 
         ' AgencyInfo.inf must contain a line of at least eight comma fields whose first field
-        ' equals TempFile. The loop keeps only the last line read, which is the matching one. If
-        ' ConvOpChoice is not 1, 2 or 3, TempFile stays "" and only a line with an empty first
+        ' equals AgencyType. The loop keeps only the last line read, which is the matching one. If
+        ' ConvOpChoice is not 1, 2 or 3, AgencyType stays "" and only a line with an empty first
         ' field matches.
         Dim TxtAgInfo As StreamReader = New StreamReader(Path & "\Program Files\Renrarix\ccm\inf\AgencyInfo.inf")
         Do
             SenderLine = TxtAgInfo.ReadLine()
             SplitArray5 = Split(SenderLine, ",")
             P01Type = SplitArray5(0)
-            P02Agent = SplitArray5(1)
-            P03AgentCode = SplitArray5(2)
+            P02AgentAttn = SplitArray5(1)
+            P03AgentName = SplitArray5(2)
             P04AgentAddr1 = SplitArray5(3)
             P05AgentAddr2 = SplitArray5(4)
-            P06AgentAddr3 = SplitArray5(5)
-            P07AgentCity = SplitArray5(6)
-            P08AgentST = SplitArray5(7)
+            P06AgentCity = SplitArray5(5)
+            P07AgentST = SplitArray5(6)
+            P08AgentZip = SplitArray5(7)
 
-            If LTrim(P02Agent) <> "" Then P02Agent = LTrim(P02Agent) + ControlChars.NewLine
+            If LTrim(P02AgentAttn) <> "" Then P02AgentAttn = LTrim(P02AgentAttn) + ControlChars.NewLine
             If LTrim(P05AgentAddr2) <> "" Then P05AgentAddr2 = LTrim(P05AgentAddr2) + ControlChars.NewLine
 
-            ' As an example, fields code, addr1, addr2, addr3, city and ST give "code", "addr1"
-            ' and "addr2" on separate lines, then "addr3, city ST" and a blank line. The addr2
+            ' As an example, fields name, addr1, addr2, city, ST and zip give "name", "addr1"
+            ' and "addr2" on separate lines, then "city, ST zip" and a blank line. The addr2
             ' line is left out when that field is blank.
-            SendName = P03AgentCode & ControlChars.NewLine & P04AgentAddr1 & ControlChars.NewLine & _
-            P05AgentAddr2 & P06AgentAddr3 & ", " & P07AgentCity & " " & P08AgentST & ControlChars.NewLine & ControlChars.NewLine
-        Loop Until SplitArray5(0) = TempFile
+            SendName = P03AgentName & ControlChars.NewLine & P04AgentAddr1 & ControlChars.NewLine & _
+            P05AgentAddr2 & P06AgentCity & ", " & P07AgentST & " " & P08AgentZip & ControlChars.NewLine & ControlChars.NewLine
+        Loop Until SplitArray5(0) = AgencyType
         TxtAgInfo.Close()
 
         ' This gives 52 slots (0 to 51) for the 52 lines read below. Only slots 0 to 22 are used.
@@ -308,19 +308,19 @@ Public Class Dispute1
         UsFirst = UsName(0)
         UsName1 = UsName(1)
         UsLast = UsName(2)
-        UsName2 = UsName(3)
-        SrtDTyp = UsName(4)
-        OneLitr = UsName(5)
-        UsDrctry1 = UsName(6)
+        UsSuffix = UsName(3)
+        UsSsn1 = UsName(4)
+        UsSsn2 = UsName(5)
+        UsSsn3 = UsName(6)
         UsDrctry2 = UsName(7)
         PlusParaDis = UsName(8)
         PlusDataDis = UsName(9)
         UsAddr1 = UsName(10)
-        PopSec = UsName(11)
+        UsAddr2 = UsName(11)
         UsCity = UsName(12)
         UsState = UsName(13)
         UsZip = UsName(14)
-        UsFile3 = UsName(15)
+        UsZip4 = UsName(15)
         UsFile1 = UsName(16)
         UsFile2 = UsName(17)
         UsHedData1 = UsName(18)
@@ -341,29 +341,29 @@ Public Class Dispute1
         Else
             UsHedPara2 = ControlChars.NewLine
         End If
-        ' For example, "A", "B", "C" and an empty UsName2 give "A B. C" followed by a line break.
-        ' A non-empty UsName2 "D" gives "A B. C, D".
+        ' For example, "A", "B", "C" and an empty UsSuffix give "A B. C" followed by a line break.
+        ' A non-empty UsSuffix "D" gives "A B. C, D".
         If Microsoft.VisualBasic.LTrim(UsName1) <> "" Then UsName1 = UsName1 & ". "
-        If Microsoft.VisualBasic.LTrim(UsName2) = "" Then
-            UsName2 = ControlChars.NewLine
+        If Microsoft.VisualBasic.LTrim(UsSuffix) = "" Then
+            UsSuffix = ControlChars.NewLine
         Else
-            UsName2 = ", " & UsName2 & ControlChars.NewLine
+            UsSuffix = ", " & UsSuffix & ControlChars.NewLine
         End If
-        If Microsoft.VisualBasic.LTrim(PopSec) = "" Then
-            PopSec = ControlChars.NewLine
+        If Microsoft.VisualBasic.LTrim(UsAddr2) = "" Then
+            UsAddr2 = ControlChars.NewLine
         Else
-            PopSec = ", " & PopSec & ControlChars.NewLine
+            UsAddr2 = ", " & UsAddr2 & ControlChars.NewLine
         End If
-        ' For example, UsZip "12345" with UsFile3 "6789" gives "12345-6789" followed by two blank
-        ' lines. An empty UsFile3 ends the line with no blank line.
-        If Microsoft.VisualBasic.LTrim(UsFile3) = "" Then
-            UsFile3 = ControlChars.NewLine
+        ' For example, UsZip "12345" with UsZip4 "6789" gives "12345-6789" followed by two blank
+        ' lines. An empty UsZip4 ends the line with no blank line.
+        If Microsoft.VisualBasic.LTrim(UsZip4) = "" Then
+            UsZip4 = ControlChars.NewLine
         Else
-            UsFile3 = "-" & UsFile3 & ControlChars.NewLine + ControlChars.NewLine + ControlChars.NewLine
+            UsZip4 = "-" & UsZip4 & ControlChars.NewLine + ControlChars.NewLine + ControlChars.NewLine
         End If
 
-        SenderData = UsFirst & " " & UsName1 & UsLast & UsName2 & UsAddr1 & PopSec & _
-            UsCity & ", " & UsState & " " & UsZip & UsFile3
+        SenderData = UsFirst & " " & UsName1 & UsLast & UsSuffix & UsAddr1 & UsAddr2 & _
+            UsCity & ", " & UsState & " " & UsZip & UsZip4
 
         SalutaryData = System.DateTime.Today.ToLongDateString
         ' The letter order is: sender block, optional extra lines, bureau address, today's long
@@ -421,16 +421,16 @@ Public Class Dispute1
         InitializeComponent()
         ContAdd = False
 
-        Dim TempFile As String
+        Dim AgencyType As String
         Dim TempPath As String
         Dim ConvOpChoice As String
         Dim Temp5 As String = ""
         Dim Month1 As String
         Dim Day1 As String
         Dim OpOrigin As String
-        Dim RepRdg As String
+        Dim OpUser As String
         ' Add any initialization after the InitializeComponent() call.
-        TempFile = ""
+        AgencyType = ""
         TempPath = Microsoft.VisualBasic.Left(AppDomain.CurrentDomain.BaseDirectory, 2)
         Dim TxtOpData As StreamReader = New StreamReader(TempPath & "\Program Files\Renrarix\ccm\inf\Opdata.inf")
         Temp5 = TxtOpData.ReadLine()
@@ -438,26 +438,26 @@ Public Class Dispute1
         OpOrigin = SplitArray5(0)
         Month1 = SplitArray5(1)
         Day1 = SplitArray5(2)
-        RepRdg = SplitArray5(3)
+        OpUser = SplitArray5(3)
         ConvOpChoice = SplitArray5(4)
         TxtOpData.Close()
         If ConvOpChoice = "1" Then
-            TempFile = "EXP"
+            AgencyType = "EXP"
             Me.Text = "  Disputed Item for [Experian Letter]"
         End If
         If ConvOpChoice = "2" Then
-            TempFile = "TRA"
+            AgencyType = "TRA"
             Me.Text = "  Disputed Item for [TransUnion Letter]"
         End If
         If ConvOpChoice = "3" Then
-            TempFile = "EQU"
+            AgencyType = "EQU"
             Me.Text = "  Disputed Item for [Equifax Letter]"
         End If
 
     End Sub
 
    Private Sub AddButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddButton.Click
-        Dim TempFile As String
+        Dim AgencyType As String
         Dim TempPath As String
         Dim ConvOpChoice As String
         Dim Month1 As String
@@ -512,7 +512,7 @@ Public Class Dispute1
         End If
 
         LINE8 = ""
-        TempFile = ""
+        AgencyType = ""
         TempPath = Microsoft.VisualBasic.Left(AppDomain.CurrentDomain.BaseDirectory, 2)
         Dim TxtOpData As StreamReader = New StreamReader(TempPath & "\Program Files\Renrarix\ccm\inf\Opdata.inf")
         LINE8 = TxtOpData.ReadLine()
@@ -525,15 +525,15 @@ Public Class Dispute1
         TxtOpData.Close()
 
         If ConvOpChoice = "1" Then
-            TempFile = "EXP"
+            AgencyType = "EXP"
             Me.Text = "  Disputed Item for [Experian Letter]"
         End If
         If ConvOpChoice = "2" Then
-            TempFile = "TRA"
+            AgencyType = "TRA"
             Me.Text = "  Disputed Item for [TransUnion Letter]"
         End If
         If ConvOpChoice = "3" Then
-            TempFile = "EQU"
+            AgencyType = "EQU"
             Me.Text = "  Disputed Item for [Equifax Letter]"
         End If
         ' ContAdd is Shared. A new form and the No branch below set it back to False, and only a
@@ -549,7 +549,7 @@ Public Class Dispute1
         ' This is a single comma-joined record per item: bureau code, today's date, reported date,
         ' type, account and merchant, without the reason. A comma typed into the account or
         ' merchant adds an extra field to the record.
-        AddItemFile = TempFile + "," + Today.ToShortDateString + "," + RepMMComboBox.Text + "/" + RepDDComboBox.Text + "/" + RepYYTextBox.Text + "," + Microsoft.VisualBasic.LTrim(Microsoft.VisualBasic.RTrim(DisComboBox.Text)) + ",Account or Ref. No.: " + Microsoft.VisualBasic.StrConv(Microsoft.VisualBasic.LTrim(Microsoft.VisualBasic.RTrim(AcctTextBox.Text)), VbStrConv.Uppercase) + ",Merchant Name or Source: " + Microsoft.VisualBasic.StrConv(Microsoft.VisualBasic.LTrim(Microsoft.VisualBasic.RTrim(MerchTextBox.Text)), VbStrConv.ProperCase)
+        AddItemFile = AgencyType + "," + Today.ToShortDateString + "," + RepMMComboBox.Text + "/" + RepDDComboBox.Text + "/" + RepYYTextBox.Text + "," + Microsoft.VisualBasic.LTrim(Microsoft.VisualBasic.RTrim(DisComboBox.Text)) + ",Account or Ref. No.: " + Microsoft.VisualBasic.StrConv(Microsoft.VisualBasic.LTrim(Microsoft.VisualBasic.RTrim(AcctTextBox.Text)), VbStrConv.Uppercase) + ",Merchant Name or Source: " + Microsoft.VisualBasic.StrConv(Microsoft.VisualBasic.LTrim(Microsoft.VisualBasic.RTrim(MerchTextBox.Text)), VbStrConv.ProperCase)
 
         ' One line is written per added item. The file persists until Build moves it into PosFile
         ' or Cancel deletes it.
