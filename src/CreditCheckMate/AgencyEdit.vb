@@ -25,31 +25,31 @@ Public Class AgencyEdit
         Dim TradeArr(), EXPArr(), EQUArr(), TRAArr(), StateArr(), CityArr(), ZipArr(), Addr2Arr(), Addr1Arr(), AttnArr() As String
         Dim TradeStr, StrA, StrB(), StrC(), StrD(), AttnNameArr(), AddArrX1(), AddArrX2(), BureauArr() As String
         Dim BureauRecCnt, IRC, TRAIRC, EQUIRC, EXPIRC As Integer
-        Dim FileData, CurBureau, EXPName, EQUName, TRAName, RecStr, BackupDrive As String
+        Dim FileData, CurBureau, EXPName, EQUName, TRAName, RecStr, AppDrive As String
 
         FileData = ""
         CurBureau = ""
         ' Takes the drive of the program folder, for example "C:" from "C:\Apps\", so both
         ' settings files are opened on the drive the program runs from.
-        BackupDrive = Microsoft.VisualBasic.Left(AppDomain.CurrentDomain.BaseDirectory, 2)
+        AppDrive = Microsoft.VisualBasic.Left(AppDomain.CurrentDomain.BaseDirectory, 2)
 
         ' READ THE TODAY'S DATE FROM THE Opdata.inf FILE
         Dim OpDataFile As StreamReader = _
-         New StreamReader(BackupDrive + "\Program Files\Renrarix\ccm\inf\Opdata.inf")
+         New StreamReader(AppDrive + "\Program Files\Renrarix\ccm\inf\Opdata.inf")
         ' Read the first record of the Opdata.inf file
         FileData = OpDataFile.ReadLine()
 
         'Extract the Today's Date from the Opdata.inf file
         Dim WS() As String
         WS = Split(FileData, ",")                    'Get Today's date
-        Dim DW, MS, DYS, OIL, OUL As String          'days of week name, month name, and year number
+        Dim DW, MS, DYS, UserOpt, BureauOpt As String 'days of week name, month name, and year number
         DW = WS(0)                                   'Day of Week - Example: Friday
         MS = WS(1)                                   'Month Name - Example:January
         DYS = WS(2)                                  'Day of Month - Example: 10
-        OIL = WS(3)                                  'Next 14 day due date - Example: 01/07/2004
-        ' Only OUL is used below. "1", "2" or "3" picks Experian, TransUnion or Equifax for
+        UserOpt = WS(3)                              'User: 1 or 2 - Example: 1
+        ' Only BureauOpt is used below. "1", "2" or "3" picks Experian, TransUnion or Equifax for
         ' display; any other value leaves all fields empty.
-        OUL = WS(4)                                  'Next item number (172=refnum 147) - Example: 1
+        BureauOpt = WS(4)                            'Bureau: 1 Experian, 2 TransUnion, 3 Equifax
         OpDataFile.Close()
 
         '----------------------------------------------
@@ -61,7 +61,7 @@ Public Class AgencyEdit
         ReDim StrC(4)
 
         Dim AgArFile As StreamReader = _
-         New StreamReader(BackupDrive + "\Program Files\Renrarix\ccm\inf\AgencyInfo.inf")
+         New StreamReader(AppDrive + "\Program Files\Renrarix\ccm\inf\AgencyInfo.inf")
         ' Each pass reads four lines, and the end check looks only at the last of them. The file
         ' must therefore hold three bureau lines with the "~!" marker as the fourth line; with the
         ' marker anywhere else, the loop goes on to read another four lines.
@@ -105,7 +105,7 @@ Public Class AgencyEdit
         AgArFile.Close()
 
         ' DISPLAY THE APPROPRIATE UPDATE FOR THE REQUESTED CREDIT BUREAU
-        If OUL = "1" Then
+        If BureauOpt = "1" Then
             CurBureau = "EXP"
             BureauComboBox.Text = "Experian"
             AgenAttnTextBox.Text = AArr(EXPIRC)
@@ -117,7 +117,7 @@ Public Class AgencyEdit
 
         End If
 
-        If OUL = "2" Then
+        If BureauOpt = "2" Then
             CurBureau = "TRA"
             BureauComboBox.Text = "TransUnion"
             'User selected transunion, now pull its data and use it as the default data.
@@ -130,7 +130,7 @@ Public Class AgencyEdit
 
         End If
 
-        If OUL = "3" Then
+        If BureauOpt = "3" Then
             CurBureau = "EQU"
             BureauComboBox.Text = "Equifax"
             'User selected equifax, now pull its data and use it as the default data.
@@ -188,27 +188,27 @@ Public Class AgencyEdit
         Dim TradeArr(), EXPArr(), EQUArr(), TRAArr(), StateArr(), CityArr(), ZipArr(), Addr2Arr(), Addr1Arr(), AttnArr() As String
         Dim TradeStr, StrA, StrB(), StrC(), StrD(), AttnNameArr(), AddArrX1(), AddArrX2(), BureauArr() As String
         Dim BureauRecCnt, IRC, TRAIRC, EQUIRC, EXPIRC As Integer
-        Dim FileData, CurBureau, EXPName, EQUName, TRAName, RecStr, BackupDrive As String
+        Dim FileData, CurBureau, EXPName, EQUName, TRAName, RecStr, AppDrive As String
 
         FileData = ""
         CurBureau = ""
-        BackupDrive = Microsoft.VisualBasic.Left(AppDomain.CurrentDomain.BaseDirectory, 2)
+        AppDrive = Microsoft.VisualBasic.Left(AppDomain.CurrentDomain.BaseDirectory, 2)
 
         ' READ THE TODAY'S DATE FROM THE Opdata.inf FILE
         Dim OpDataFile As StreamReader = _
-         New StreamReader(BackupDrive + "\Program Files\Renrarix\ccm\inf\Opdata.inf")
+         New StreamReader(AppDrive + "\Program Files\Renrarix\ccm\inf\Opdata.inf")
         ' Read the first record of the Opdata.inf file
         FileData = OpDataFile.ReadLine()
 
         'Extract the Today's Date from the Opdata.inf file
         Dim WS() As String
         WS = Split(FileData, ",")                    'Get Today's date
-        Dim DW, MS, DYS, OIL, OUL As String          'days of week name, month name, and year number
+        Dim DW, MS, DYS, UserOpt, BureauOpt As String 'days of week name, month name, and year number
         DW = WS(0)                                   'Day of Week - Example: Friday
         MS = WS(1)                                   'Month Name - Example:January
         DYS = WS(2)                                  'Day of Month - Example: 10
-        OIL = WS(3)                                  'Next 14 day due date - Example: 01/07/2004
-        OUL = WS(4)                                  'Next item number (172=refnum 147) - Example: 1
+        UserOpt = WS(3)                              'User: 1 or 2 - Example: 1
+        BureauOpt = WS(4)                            'Bureau: 1 Experian, 2 TransUnion, 3 Equifax
         OpDataFile.Close()
 
         '----------------------------------------------
@@ -234,7 +234,7 @@ Public Class AgencyEdit
         Next
 
         Dim AgArFile As StreamReader = _
-         New StreamReader(BackupDrive + "\Program Files\Renrarix\ccm\inf\AgencyInfo.inf")
+         New StreamReader(AppDrive + "\Program Files\Renrarix\ccm\inf\AgencyInfo.inf")
         Do
             'Read the records of the AgencyInfo.inf file: three bureaus and the end marker
             For IRC = 0 To 3
@@ -314,31 +314,31 @@ Public Class AgencyEdit
     ''' Checks the required boxes, then rewrites AgencyInfo.inf with the edited bureau's line
     ''' replaced and closes the form. Nothing is written while any check fails.
     ''' </summary>
-    Private Sub AgenEdSaveButton_Click(ByVal sender As System.Object, ByVal e4 As System.EventArgs) Handles AgenEdSaveButton.Click
+    Private Sub AgenEdSaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgenEdSaveButton.Click
         Dim TradeArr(), EXPArr(), EQUArr(), TRAArr(), StateArr(), CityArr(), ZipArr(), Addr2Arr(), Addr1Arr(), AttnArr() As String
         Dim TradeStr, StrA, StrB(), StrC(), StrD(), AttnNameArr(), AddArrX1(), AddArrX2(), BureauArr() As String
         Dim BureauRecCnt, WRC, TRAIRC, EQUIRC As Integer
-        Dim FileData, CurBureau, EXPName, EQUName, TRAName, RecStr, BackupDrive As String
+        Dim FileData, CurBureau, EXPName, EQUName, TRAName, RecStr, AppDrive As String
 
         FileData = ""
         CurBureau = ""
-        BackupDrive = Microsoft.VisualBasic.Left(AppDomain.CurrentDomain.BaseDirectory, 2)
+        AppDrive = Microsoft.VisualBasic.Left(AppDomain.CurrentDomain.BaseDirectory, 2)
 
         ' READ THE TODAY'S DATE FROM THE Opdata.inf FILE
         Dim OpDataFile As StreamReader = _
-         New StreamReader(BackupDrive + "\Program Files\Renrarix\ccm\inf\Opdata.inf")
+         New StreamReader(AppDrive + "\Program Files\Renrarix\ccm\inf\Opdata.inf")
         ' Read the first record of the Opdata.inf file
         FileData = OpDataFile.ReadLine()
 
         'Extract the Today's Date from the Opdata.inf file
         Dim WS() As String
         WS = Split(FileData, ",")                    'Get Today's date
-        Dim DW, MS, DYS, OIL, OUL As String          'days of week name, month name, and year number
+        Dim DW, MS, DYS, UserOpt, BureauOpt As String 'days of week name, month name, and year number
         DW = WS(0)                                   'Day of Week - Example: Friday
         MS = WS(1)                                   'Month Name - Example:January
         DYS = WS(2)                                  'Day of Month - Example: 10
-        OIL = WS(3)                                  'Next 14 day due date - Example: 01/07/2004
-        OUL = WS(4)                                  'Next item number (172=refnum 147) - Example: 1
+        UserOpt = WS(3)                              'User: 1 or 2 - Example: 1
+        BureauOpt = WS(4)                            'Bureau: 1 Experian, 2 TransUnion, 3 Equifax
         OpDataFile.Close()
 
         '----------------------------------------------
@@ -350,7 +350,7 @@ Public Class AgencyEdit
         ReDim StrD(4)
 
         Dim AgArFile2 As StreamReader = _
-         New StreamReader(BackupDrive + "\Program Files\Renrarix\ccm\inf\AgencyInfo.inf")
+         New StreamReader(AppDrive + "\Program Files\Renrarix\ccm\inf\AgencyInfo.inf")
         ' Same four-line pass as on load. Slots are filled by line position, not by bureau code.
         Do
             'Read the records of the AgencyInfo.inf file: three bureaus and the end marker
@@ -487,7 +487,7 @@ Public Class AgencyEdit
 
         ' SAVE THE AGENCY FILE UPDATED FROM THE COMBO SELECTION AND/OR TEXT BOXES JUST FILLED IN.
         ' BELOW WOULD WRITE ALL THREE CREDIT BUREAU INFO TO THE SAME FILE FOR EDITS AND DELETES
-        Dim AFile As StreamWriter = File.CreateText(BackupDrive + "\Program Files\Renrarix\ccm\inf\AgencyInfo.inf")
+        Dim AFile As StreamWriter = File.CreateText(AppDrive + "\Program Files\Renrarix\ccm\inf\AgencyInfo.inf")
         ' File.CreateText replaces the whole file. The marker line carries seven commas so it
         ' splits into the eight fields the reader needs.
         AFile.WriteLine(StrD(0))
