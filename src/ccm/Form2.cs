@@ -73,7 +73,7 @@ namespace ccm
                 InitListView();
                 for (int i = 0; i < intCount; i++)
                 {
-                    AddItemListView(string.Format("{0}", db.name[i]), string.Format("{0}", db.waight[i]), string.Format("{0}", db.cal[i]));
+                    AddItemListView(db.name[i], db.waight[i], db.cal[i]);
                 }
             }
         }
@@ -97,15 +97,15 @@ namespace ccm
 
         }
 
-        private void AddItemListView(string buf1, string buf2, string buf3)
+        private void AddItemListView(string name, string weight, string calorie)
         {
-            string[] point;
-            point = new string[3];
+            string[] row;
+            row = new string[3];
 
-            point[0] = buf1;
-            point[1] = buf2;
-            point[2] = buf3;
-            var lvi = new ListViewItem(point);
+            row[0] = name;
+            row[1] = weight;
+            row[2] = calorie;
+            var lvi = new ListViewItem(row);
             //アイテムの追加
             listView1.Items.Add(lvi);
         }

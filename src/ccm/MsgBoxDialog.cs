@@ -4,12 +4,12 @@ namespace ccm
 {
     class MsgBoxDialog
     {
-        public void show(string mess, string str, int no)
+        public void show(string title, string str, int iconno)
         {
             Form4 frm = new Form4();
 
-            frm.iconno = no;
-            frm.Text = mess;
+            frm.iconno = iconno;
+            frm.Text = title;
             frm.StartPosition = FormStartPosition.CenterParent;
             if (str.Length < 14)
             {
